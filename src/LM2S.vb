@@ -59,7 +59,7 @@ Public Class LM2S
 
     Public Sub send() Implements LM.send
         Dim data As GuiData = frmMain.getGUI()
-        Dim frame(getFrameSize()) As Byte
+        Dim frame(getFrameSize() - 1) As Byte
 
         frame(0) = getDeviceCode()
 

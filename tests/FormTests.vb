@@ -15,4 +15,20 @@ Public Class FormTests
             Assert.Equal("Dauer", list.SelectedItem)
         Next
     End Sub
+
+    <Fact>
+    Public Sub NavAndLandingBoxesEnableTheirLevelLists()
+        Dim form As frmMain = ShowForm()
+        Dim pairs As New Dictionary(Of CheckBox, ComboBox) From {
+            {form.chkNav1, form.cmbNav1PWM}, {form.chkLand1, form.cmbLand1PWM},
+            {form.chkNav2, form.cmbNav2PWM}, {form.chkLand2, form.cmbLand2PWM},
+            {form.chkNav3, form.cmbNav3PWM}, {form.chkLand3, form.cmbLand3PWM}}
+
+        For Each pair As KeyValuePair(Of CheckBox, ComboBox) In pairs
+            pair.Key.Checked = True
+            Assert.True(pair.Value.Enabled, pair.Key.Name)
+            pair.Key.Checked = False
+            Assert.False(pair.Value.Enabled, pair.Key.Name)
+        Next
+    End Sub
 End Class
