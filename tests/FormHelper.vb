@@ -1,6 +1,8 @@
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 Friend Module FormHelper
+    Public Const MODULE_PORT As Integer = 7
+
     ''' <summary>
     ''' Drops this thread's earlier default instance of frmMain and shows a new one, the window
     ''' that the program's start opens.
@@ -14,17 +16,22 @@ Friend Module FormHelper
     End Function
 
     ''' <summary>
-    ''' Starts the light module stand-in on COM&lt;port&gt; in the working directory, where the
-    ''' program's serial port looks for it, and waits until it has linked the port.
+    ''' Runs the steps while a light module stand-in of the given code answers on COM7, linked in
+    ''' the working directory, where the program's serial port looks for it.
     ''' </summary>
-    Function StartModule(ByVal port As Integer, ByVal code As Byte) As Process
+    Sub WithModule(ByVal code As Byte, ByVal steps As Action)
         Dim exe As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "LightModule.exe")
-        Dim info As New ProcessStartInfo("mono", """" & exe & """ COM" & port & " " & code) With {
+        Dim info As New ProcessStartInfo("mono", """" & exe & """ COM" & MODULE_PORT & " " & code) With {
             .UseShellExecute = False, .RedirectStandardOutput = True, .WorkingDirectory = Environment.CurrentDirectory}
         Dim stub As Process = Process.Start(info)
-        stub.StandardOutput.ReadLine()
-        Return stub
-    End Function
+        Try
+            ' Its first line says that the port is linked.
+            stub.StandardOutput.ReadLine()
+            steps()
+        Finally
+            stub.Kill()
+        End Try
+    End Sub
 
     ''' <summary>
     ''' Types the port and clicks Load from Module, then pumps messages until tmrReceive has ticked.

@@ -1,17 +1,10 @@
 Public Class LoadTests
-    Private Const PORT As Integer = 7
-
     <Theory>
     <InlineData(4, "Light Module 2 - Small")>
     <InlineData(6, "Light Module 2 - Small PWM")>
     Public Sub LoadFillsTheFormFromTheModule(ByVal code As Byte, ByVal name As String)
         Dim form As frmMain = ShowForm()
-        Dim stub As Process = StartModule(PORT, code)
-        Try
-            LoadFromModule(form, PORT)
-        Finally
-            stub.Kill()
-        End Try
+        WithModule(code, Sub() LoadFromModule(form, MODULE_PORT))
 
         Assert.Equal("Data successful received", form.lblStatus.Text)
         Assert.Equal(name, form.txtDevice.Text)
@@ -57,12 +50,7 @@ Public Class LoadTests
     <Fact>
     Public Sub AModuleOfAnotherCodeIsUnknown()
         Dim form As frmMain = ShowForm()
-        Dim stub As Process = StartModule(PORT, 5)
-        Try
-            LoadFromModule(form, PORT)
-        Finally
-            stub.Kill()
-        End Try
+        WithModule(5, Sub() LoadFromModule(form, MODULE_PORT))
 
         Assert.Equal("Unknown Device", form.lblStatus.Text)
         Assert.False(form.cmdSave.Enabled)

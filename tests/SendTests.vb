@@ -1,30 +1,26 @@
 Public Class SendTests
-    Private Const PORT As Integer = 7
-
     <Theory>
     <InlineData(4)>
     <InlineData(6)>
     Public Sub SendWritesTheChangesThatTheNextLoadReadsBack(ByVal code As Byte)
         Dim form As frmMain = ShowForm()
-        Dim stub As Process = StartModule(PORT, code)
-        Try
-            LoadFromModule(form, PORT)
-            form.txtDelay.Text = "12"
-            form.txtPulse1.Text = "2000"
-            form.txtPulse2.Text = "700"
-            form.chkStrobe1.Checked = False
-            form.chkACL2.Checked = True
-            form.cmbNav2PWM.SelectedIndex = 9
-            form.cmbLand1PWM.SelectedIndex = 8
-            form.cmdSave.PerformClick()
-            PumpWhile(Function() form.tmrAck.Enabled)
-            Assert.Equal("Data sent. OK", form.lblStatus.Text)
+        WithModule(code,
+            Sub()
+                LoadFromModule(form, MODULE_PORT)
+                form.txtDelay.Text = "12"
+                form.txtPulse1.Text = "2000"
+                form.txtPulse2.Text = "700"
+                form.chkStrobe1.Checked = False
+                form.chkACL2.Checked = True
+                form.cmbNav2PWM.SelectedIndex = 9
+                form.cmbLand1PWM.SelectedIndex = 8
+                form.cmdSave.PerformClick()
+                PumpWhile(Function() form.tmrAck.Enabled)
+                Assert.Equal("Data sent. OK", form.lblStatus.Text)
 
-            form = ShowForm()
-            LoadFromModule(form, PORT)
-        Finally
-            stub.Kill()
-        End Try
+                form = ShowForm()
+                LoadFromModule(form, MODULE_PORT)
+            End Sub)
 
         Assert.Equal("Data successful received", form.lblStatus.Text)
         Assert.Equal(" 12", form.txtDelay.Text)
@@ -42,15 +38,13 @@ Public Class SendTests
     <Fact>
     Public Sub ADelayOutsideItsRangeIsRefused()
         Dim form As frmMain = ShowForm()
-        Dim stub As Process = StartModule(PORT, 4)
-        Try
-            LoadFromModule(form, PORT)
-            form.txtDelay.Text = "99"
-            form.cmdSave.PerformClick()
-            PumpWhile(Function() form.tmrAck.Enabled)
-        Finally
-            stub.Kill()
-        End Try
+        WithModule(4,
+            Sub()
+                LoadFromModule(form, MODULE_PORT)
+                form.txtDelay.Text = "99"
+                form.cmdSave.PerformClick()
+                PumpWhile(Function() form.tmrAck.Enabled)
+            End Sub)
 
         Assert.Equal("Error: NAK received.", form.lblStatus.Text)
     End Sub
@@ -60,12 +54,7 @@ Public Class SendTests
     <InlineData(6)>
     Public Sub DefaultSettingsShowTheDefaultsOfTheKindLoaded(ByVal code As Byte)
         Dim form As frmMain = ShowForm()
-        Dim stub As Process = StartModule(PORT, code)
-        Try
-            LoadFromModule(form, PORT)
-        Finally
-            stub.Kill()
-        End Try
+        WithModule(code, Sub() LoadFromModule(form, MODULE_PORT))
         form.cmdDefault.PerformClick()
 
         Dim expected As GuiData = If(code = 6, New LM2S_PWM().getDefaults(), New LM2S().getDefaults())
