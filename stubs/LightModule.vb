@@ -52,9 +52,10 @@ Module LightModule
                         b = readByte(master, 100)
                     Loop
 
+                    Dim data() As Byte = received.ToArray()
                     Dim answer As Byte = &H15
-                    If accepts(frame, received.ToArray()) Then
-                        frame = received.ToArray()
+                    If accepts(frame, data) Then
+                        frame = data
                         answer = &H6
                     End If
                     write(master, {answer}, New IntPtr(1))
