@@ -97,6 +97,13 @@ Public Class frmMain
             tmrReceive.Enabled = True
 
         Catch ex As Exception
+            ' A failed Open is reported and closed in openSerial; a write that fails after it is
+            ' reported here.
+            If serial.IsOpen Then
+                serial.Close()
+                lblStatus.Text = ex.Message
+                Beep()
+            End If
         End Try
 
     End Sub
@@ -282,7 +289,11 @@ Public Class frmMain
             ' The port stays open until tmrAck reads the answer 500 ms later.
             tmrAck.Enabled = True
         Catch ex As Exception
-
+            If serial.IsOpen Then
+                serial.Close()
+                lblStatus.Text = ex.Message
+                Beep()
+            End If
         End Try
 
     End Sub
@@ -298,8 +309,8 @@ Public Class frmMain
             serial.Close()
             Me.lblStatus.Text = ex.Message
             Beep()
-            ' Rethrowing stops the caller before it writes. The callers' empty Catch blocks leave
-            ' the message shown here as the only report.
+            ' Rethrowing stops the caller before it writes. The port is closed now, so the callers'
+            ' Catch blocks leave the message shown here as the only report.
             Throw ex
         End Try
     End Sub
