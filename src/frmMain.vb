@@ -13,7 +13,7 @@ Public Class frmMain
     Private devices As New ArrayList
     Private currentDevice As LM
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         serial.BaudRate = 2400
         serial.DataBits = 8
         serial.StopBits = IO.Ports.StopBits.One
@@ -79,7 +79,7 @@ Public Class frmMain
 
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdLoad.Click
+    Private Sub cmdLoad_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdLoad.Click
         Try
 
             lblStatus.Text = "Open Port..."
@@ -117,7 +117,7 @@ Public Class frmMain
 
     End Sub
 
-    Private Sub CheckBox2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkNav1.CheckedChanged
+    Private Sub chkNav1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkNav1.CheckedChanged
         cmbNav1PWM.Enabled = chkNav1.Checked
     End Sub
 
@@ -206,7 +206,7 @@ Public Class frmMain
 
     End Sub
 
-    Private Sub Button1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDefault.Click
+    Private Sub cmdDefault_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDefault.Click
         setGUI(currentDevice.getDefaults())
     End Sub
 
@@ -283,7 +283,7 @@ Public Class frmMain
 
             For i = 0 To data.Length - 1
                 ' Each payload byte goes out as one character. This depends on the Windows-1252
-                ' encoding set in Form1_Load.
+                ' encoding set in frmMain_Load.
                 serial.Write(Chr(data(i)))
             Next
             ' The port stays open until tmrAck reads the answer 500 ms later.
