@@ -34,13 +34,9 @@ Public Class Functions
     ''' Low byte first: lo = &amp;HDC, hi = &amp;H05 gives 1500.
     ''' </summary>
     Public Shared Function bytesToInt(ByVal lo As Byte, ByVal hi As Byte) As UInt32
-        Dim value As UInt32 = 0
-        Dim xlo As UInt32 = lo
-        Dim xhi As UInt32 = hi
-
-        value = xhi
+        Dim value As UInt32 = hi
         value <<= 8
-        value += xlo
+        value += lo
 
         Return value
     End Function

@@ -18,7 +18,7 @@ Public Class LM2S
     ''' </summary>
     Public Sub received(ByVal data() As Byte) Implements LM.received
         If data.Length <> getFrameSize() Then
-            frmMain.lblStatus.Text = "Invalid Data: Length (" & CStr(data.Length) & ")"
+            frmMain.lblStatus.Text = "Invalid Data: Length (" & data.Length & ")"
             Beep()
             Return
         End If
@@ -86,8 +86,7 @@ Public Class LM2S
             chksum += frame(i)
         Next
 
-        Dim chk As Byte = chksum Mod 255
-        frame(9) = chk
+        frame(9) = chksum Mod 255
 
         frmMain.sendSerial(frame)
     End Sub

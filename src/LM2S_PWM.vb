@@ -81,7 +81,7 @@ Public Class LM2S_PWM
     ''' </summary>
     Public Sub received(ByVal data() As Byte) Implements LM.received
         If data.Length <> getFrameSize() Then
-            frmMain.lblStatus.Text = "Invalid Data: Length (" & CStr(data.Length) & ")"
+            frmMain.lblStatus.Text = "Invalid Data: Length (" & data.Length & ")"
             Beep()
             Return
         End If
@@ -165,8 +165,7 @@ Public Class LM2S_PWM
         Next
 
         ' A byte sum of 1000 gives 1000 Mod 255 = 235.
-        Dim chk As Byte = chksum Mod 255
-        frame(15) = chk
+        frame(15) = chksum Mod 255
 
         frmMain.sendSerial(frame)
     End Sub

@@ -249,20 +249,16 @@ Public Class frmMain
         ret.pulse1 = toNum(txtPulse1.Text)
         ret.pulse2 = toNum(txtPulse2.Text)
 
-        Dim channels(3, 4) As Boolean
-        Dim pwm(3, 2) As Byte
         Dim i, j As Integer
 
         For i = 0 To 2
             For j = 0 To 3
-                channels(i, j) = modeChecks(i, j).Checked
+                ret.channels(i, j) = modeChecks(i, j).Checked
             Next
             For j = 0 To 1
-                pwm(i, j) = pwmLists(i, j).SelectedIndex
+                ret.pwm(i, j) = pwmLists(i, j).SelectedIndex
             Next
         Next
-        ret.pwm = pwm
-        ret.channels = channels
         Return ret
     End Function
 
