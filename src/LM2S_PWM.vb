@@ -128,7 +128,7 @@ Public Class LM2S_PWM
 
     Public Sub send() Implements LM.send
         Dim data As GuiData = frmMain.getGUI()
-        Dim frame(15) As Byte
+        Dim frame(getFrameSize() - 1) As Byte
 
         frame(0) = getDeviceCode()
 
